@@ -1,0 +1,163 @@
+Imports System.ComponentModel.Composition
+Imports Microsoft.LightSwitch
+
+Namespace Implementation
+
+#Region "EventsData Data Service base class"
+''' <summary>
+''' Base wrapper for the EventsData service. It locates the concrete service inside a data
+''' workspace.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCode("Microsoft.LightSwitch.BuildTasks.CodeGen", "12.1.0.0")>
+<System.Diagnostics.DebuggerNonUserCode>
+Public Class EventsDataDataService
+    Inherits Microsoft.LightSwitch.ServerGenerated.Implementation.DataService(Of LightSwitchApplication.EventsData)
+
+    Public Sub New()
+    End Sub
+
+    Protected Overrides Function GetDataService(dataWorkspace As Microsoft.LightSwitch.IDataWorkspace) As IDataService
+        ' Throws InvalidCastException if the workspace is not the application's DataWorkspace
+        ' type.
+        Return CType(dataWorkspace, LightSwitchApplication.DataWorkspace).EventsData
+    End Function
+
+End Class
+#End Region
+
+#Region "EventsData ObjectContext class"
+''' <summary>
+''' Entity Framework side of the service. It builds entity objects and the object context.
+''' </summary>
+<System.CodeDom.Compiler.GeneratedCode("Microsoft.LightSwitch.BuildTasks.CodeGen", "12.1.0.0")>
+<System.Diagnostics.DebuggerNonUserCode>
+Public Class EventsDataServiceImplementation
+    Inherits Microsoft.LightSwitch.ServerGenerated.Implementation.DataServiceImplementation(Of LightSwitchApplication.EventsData)
+
+    Public Sub New(dataService As Microsoft.LightSwitch.IDataService)
+        MyBase.New(dataService)
+    End Sub
+
+    Protected Overrides Function CreateObject(type As System.Type) As Object
+        ' Each known entity type is constructed directly. Any other type falls through to the base
+        ' class, so types unknown here still resolve.
+        If GetType(LightSwitchApplication.Catagory).Equals(type) Then
+            Return New LightSwitchApplication.Catagory()
+        ElseIf GetType(LightSwitchApplication.Dept).Equals(type) Then
+            Return New LightSwitchApplication.Dept()
+        ElseIf GetType(LightSwitchApplication.EventItem).Equals(type) Then
+            Return New LightSwitchApplication.EventItem()
+        ElseIf GetType(LightSwitchApplication.ScheduleEvent).Equals(type) Then
+            Return New LightSwitchApplication.ScheduleEvent()
+        ElseIf GetType(LightSwitchApplication.ScheduleEventTest).Equals(type) Then
+            Return New LightSwitchApplication.ScheduleEventTest()
+        ElseIf GetType(LightSwitchApplication.Site).Equals(type) Then
+            Return New LightSwitchApplication.Site()
+        ElseIf GetType(LightSwitchApplication.User).Equals(type) Then
+            Return New LightSwitchApplication.User()
+        Else
+            Return MyBase.CreateObject(type)
+        End If
+    End Function
+
+    Protected Overrides Function CreateObjectContext() As LightSwitchApplication.EventsData
+        Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+        Return New LightSwitchApplication.EventsData(Me.GetEntityConnectionString("EventsData", "res://" & assembly.GetName.Name & "/EventsData.csdl|res://" & assembly.GetName.Name & "/EventsData.ssdl|res://" & assembly.GetName.Name & "/EventsData.msl", "System.Data.SqlClient", True))
+    End Function
+
+    Protected Overrides Function CreateEntityImplementation(Of T As Class)() As Microsoft.LightSwitch.Internal.IEntityImplementation
+        ' Unlike CreateObject, an unknown T yields Nothing rather than a base fallback, so callers
+        ' must expect Nothing.
+        If GetType(T).Equals(GetType(LightSwitchApplication.Catagory)) Then
+             Return New LightSwitchApplication.Catagory()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.Dept)) Then
+             Return New LightSwitchApplication.Dept()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.EventItem)) Then
+             Return New LightSwitchApplication.EventItem()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.ScheduleEvent)) Then
+             Return New LightSwitchApplication.ScheduleEvent()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.ScheduleEventTest)) Then
+             Return New LightSwitchApplication.ScheduleEventTest()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.Site)) Then
+             Return New LightSwitchApplication.Site()
+        ElseIf GetType(T).Equals(GetType(LightSwitchApplication.User)) Then
+             Return New LightSwitchApplication.User()
+        Else
+             Return Nothing
+        End If
+    End Function
+
+End Class
+#End Region
+
+#Region "Data Service Factory class"
+''' <summary>
+''' MEF hands one shared instance to every importer, so this class must keep no per-request state,
+''' and it holds none.
+''' </summary>
+<System.Diagnostics.DebuggerNonUserCode>
+<Export(GetType(Microsoft.LightSwitch.Internal.IDataServiceFactory))>
+<PartCreationPolicy(CreationPolicy.Shared)>
+<System.CodeDom.Compiler.GeneratedCode("Microsoft.LightSwitch.BuildTasks.CodeGen", "12.1.0.0")>
+Public Class __DataServiceFactory
+    Inherits Microsoft.LightSwitch.ServerGenerated.Implementation.DataServiceFactory
+
+    Protected Overrides Function CreateDataService(dataServiceType As System.Type) As Microsoft.LightSwitch.IDataService
+        ' Only EventsDataService is built here; every other service type goes to the base factory.
+        If dataServiceType.Equals(GetType(LightSwitchApplication.EventsDataService)) Then
+           Return New LightSwitchApplication.EventsDataService()
+        Else
+           Return MyBase.CreateDataService(dataServiceType)
+        End If
+    End Function
+
+    Protected Overrides Function CreateDataServiceImplementation(Of TDataService As {Microsoft.LightSwitch.IDataService, Class})(dataService As TDataService) As Microsoft.LightSwitch.Internal.IDataServiceImplementation
+        If GetType(TDataService).Equals(GetType(LightSwitchApplication.EventsDataService)) Then
+            ' The type check above guarantees that dataService is an EventsDataService, so the
+            ' cast to IDataService succeeds.
+            Return New LightSwitchApplication.Implementation.EventsDataServiceImplementation(CType(CType(dataService, Object), Microsoft.LightSwitch.IDataService))
+        Else
+            Return MyBase.CreateDataServiceImplementation(Of TDataService)(dataService)
+        End If
+    End Function
+
+End Class
+#End Region
+
+#Region "Type-Mapping Provider class"
+''' <summary>
+''' Shared MEF export that maps each entity definition type to its implementation type.
+''' </summary>
+<Export(GetType(Microsoft.LightSwitch.Internal.ITypeMappingProvider))>
+<PartCreationPolicy(CreationPolicy.Shared)>
+<System.CodeDom.Compiler.GeneratedCode("Microsoft.LightSwitch.BuildTasks.CodeGen", "12.1.0.0")>
+<System.Diagnostics.DebuggerNonUserCode>
+Public Class __TypeMapping
+    Implements Microsoft.LightSwitch.Internal.ITypeMappingProvider
+
+    Private Function GetImplementationType(definitionType As Type) As Type Implements Microsoft.LightSwitch.Internal.ITypeMappingProvider.GetImplementationType
+        ' Each entity type maps to itself. Nothing tells the caller that this provider has no
+        ' mapping for the type.
+        If GetType(LightSwitchApplication.Catagory).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.Catagory)
+        ElseIf GetType(LightSwitchApplication.Dept).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.Dept)
+        ElseIf GetType(LightSwitchApplication.EventItem).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.EventItem)
+        ElseIf GetType(LightSwitchApplication.ScheduleEvent).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.ScheduleEvent)
+        ElseIf GetType(LightSwitchApplication.ScheduleEventTest).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.ScheduleEventTest)
+        ElseIf GetType(LightSwitchApplication.Site).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.Site)
+        ElseIf GetType(LightSwitchApplication.User).Equals(definitionType) Then
+            Return GetType(LightSwitchApplication.User)
+        Else
+            Return Nothing
+        End If
+    End Function
+
+End Class
+#End Region
+
+End Namespace
