@@ -32,7 +32,7 @@ End Class
 <System.CodeDom.Compiler.GeneratedCode("Microsoft.LightSwitch.BuildTasks.CodeGen", "12.1.0.0")>
 <System.Diagnostics.DebuggerNonUserCode>
 Public Class EventsDataServiceImplementation
-    Inherits Microsoft.LightSwitch.ServerGenerated.Implementation.DataServiceImplementation(Of LightSwitchApplication.EventsData)
+    Inherits Microsoft.LightSwitch.ServerGenerated.Implementation.DataServiceImplementation(Of LightSwitchApplication.Implementation.EventsData)
 
     Public Sub New(dataService As Microsoft.LightSwitch.IDataService)
         MyBase.New(dataService)
@@ -41,47 +41,47 @@ Public Class EventsDataServiceImplementation
     Protected Overrides Function CreateObject(type As System.Type) As Object
         ' Each known entity type is constructed directly. Any other type falls through to the base
         ' class, so types unknown here still resolve.
-        If GetType(LightSwitchApplication.Catagory).Equals(type) Then
-            Return New LightSwitchApplication.Catagory()
-        ElseIf GetType(LightSwitchApplication.Dept).Equals(type) Then
-            Return New LightSwitchApplication.Dept()
-        ElseIf GetType(LightSwitchApplication.EventItem).Equals(type) Then
-            Return New LightSwitchApplication.EventItem()
-        ElseIf GetType(LightSwitchApplication.ScheduleEvent).Equals(type) Then
-            Return New LightSwitchApplication.ScheduleEvent()
-        ElseIf GetType(LightSwitchApplication.ScheduleEventTest).Equals(type) Then
-            Return New LightSwitchApplication.ScheduleEventTest()
-        ElseIf GetType(LightSwitchApplication.Site).Equals(type) Then
-            Return New LightSwitchApplication.Site()
-        ElseIf GetType(LightSwitchApplication.User).Equals(type) Then
-            Return New LightSwitchApplication.User()
+        If GetType(LightSwitchApplication.Implementation.Catagory).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.Catagory()
+        ElseIf GetType(LightSwitchApplication.Implementation.Dept).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.Dept()
+        ElseIf GetType(LightSwitchApplication.Implementation.EventItem).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.EventItem()
+        ElseIf GetType(LightSwitchApplication.Implementation.ScheduleEvent).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.ScheduleEvent()
+        ElseIf GetType(LightSwitchApplication.Implementation.ScheduleEventTest).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.ScheduleEventTest()
+        ElseIf GetType(LightSwitchApplication.Implementation.Site).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.Site()
+        ElseIf GetType(LightSwitchApplication.Implementation.User).Equals(type) Then
+            Return New LightSwitchApplication.Implementation.User()
         Else
             Return MyBase.CreateObject(type)
         End If
     End Function
 
-    Protected Overrides Function CreateObjectContext() As LightSwitchApplication.EventsData
+    Protected Overrides Function CreateObjectContext() As LightSwitchApplication.Implementation.EventsData
         Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-        Return New LightSwitchApplication.EventsData(Me.GetEntityConnectionString("EventsData", "res://" & assembly.GetName.Name & "/EventsData.csdl|res://" & assembly.GetName.Name & "/EventsData.ssdl|res://" & assembly.GetName.Name & "/EventsData.msl", "System.Data.SqlClient", True))
+        Return New LightSwitchApplication.Implementation.EventsData(Me.GetEntityConnectionString("EventsData", "res://" & assembly.GetName.Name & "/EventsData.csdl|res://" & assembly.GetName.Name & "/EventsData.ssdl|res://" & assembly.GetName.Name & "/EventsData.msl", "System.Data.SqlClient", True))
     End Function
 
     Protected Overrides Function CreateEntityImplementation(Of T As Class)() As Microsoft.LightSwitch.Internal.IEntityImplementation
         ' Unlike CreateObject, an unknown T yields Nothing rather than a base fallback, so callers
         ' must expect Nothing.
         If GetType(T).Equals(GetType(LightSwitchApplication.Catagory)) Then
-             Return New LightSwitchApplication.Catagory()
+             Return New LightSwitchApplication.Implementation.Catagory()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.Dept)) Then
-             Return New LightSwitchApplication.Dept()
+             Return New LightSwitchApplication.Implementation.Dept()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.EventItem)) Then
-             Return New LightSwitchApplication.EventItem()
+             Return New LightSwitchApplication.Implementation.EventItem()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.ScheduleEvent)) Then
-             Return New LightSwitchApplication.ScheduleEvent()
+             Return New LightSwitchApplication.Implementation.ScheduleEvent()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.ScheduleEventTest)) Then
-             Return New LightSwitchApplication.ScheduleEventTest()
+             Return New LightSwitchApplication.Implementation.ScheduleEventTest()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.Site)) Then
-             Return New LightSwitchApplication.Site()
+             Return New LightSwitchApplication.Implementation.Site()
         ElseIf GetType(T).Equals(GetType(LightSwitchApplication.User)) Then
-             Return New LightSwitchApplication.User()
+             Return New LightSwitchApplication.Implementation.User()
         Else
              Return Nothing
         End If
@@ -136,22 +136,22 @@ Public Class __TypeMapping
     Implements Microsoft.LightSwitch.Internal.ITypeMappingProvider
 
     Private Function GetImplementationType(definitionType As Type) As Type Implements Microsoft.LightSwitch.Internal.ITypeMappingProvider.GetImplementationType
-        ' Each entity type maps to itself. Nothing tells the caller that this provider has no
-        ' mapping for the type.
+        ' Each entity type maps to its Entity Framework class. Nothing tells the caller that this
+        ' provider has no mapping for the type.
         If GetType(LightSwitchApplication.Catagory).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.Catagory)
+            Return GetType(LightSwitchApplication.Implementation.Catagory)
         ElseIf GetType(LightSwitchApplication.Dept).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.Dept)
+            Return GetType(LightSwitchApplication.Implementation.Dept)
         ElseIf GetType(LightSwitchApplication.EventItem).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.EventItem)
+            Return GetType(LightSwitchApplication.Implementation.EventItem)
         ElseIf GetType(LightSwitchApplication.ScheduleEvent).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.ScheduleEvent)
+            Return GetType(LightSwitchApplication.Implementation.ScheduleEvent)
         ElseIf GetType(LightSwitchApplication.ScheduleEventTest).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.ScheduleEventTest)
+            Return GetType(LightSwitchApplication.Implementation.ScheduleEventTest)
         ElseIf GetType(LightSwitchApplication.Site).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.Site)
+            Return GetType(LightSwitchApplication.Implementation.Site)
         ElseIf GetType(LightSwitchApplication.User).Equals(definitionType) Then
-            Return GetType(LightSwitchApplication.User)
+            Return GetType(LightSwitchApplication.Implementation.User)
         Else
             Return Nothing
         End If
