@@ -8,7 +8,7 @@ Imports System.ComponentModel.Composition.Hosting
 Public NotInheritable Class DataWorkspace
     Implements Global.Microsoft.LightSwitch.IDataWorkspace
 
-    Private Shared ReadOnly __container As New CompositionContainer(New AssemblyCatalog(GetType(DataWorkspace).Assembly))
+    Private Shared ReadOnly __container As New CompositionContainer(New AssemblyCatalog(GetType(DataWorkspace).Assembly), True)
 
     Private _EventsData As EventsDataService
 
