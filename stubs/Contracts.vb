@@ -77,28 +77,21 @@ End Namespace
 Namespace Microsoft.LightSwitch.Server
 
     Public NotInheritable Class QueryExecutingDescriptor
-        Friend Sub New(name As String)
-            Me.Name = name
+        Friend Sub New()
         End Sub
-
-        Public ReadOnly Property Name As String
     End Class
 
     Public NotInheritable Class QueryExecutedDescriptor
-        Friend Sub New(name As String)
-            Me.Name = name
+        Friend Sub New()
         End Sub
-
-        Public ReadOnly Property Name As String
     End Class
 
+    ''' <summary>What a failed query threw.</summary>
     Public NotInheritable Class QueryExecuteFailedDescriptor
-        Friend Sub New(name As String, [error] As Exception)
-            Me.Name = name
+        Friend Sub New([error] As Exception)
             Me.Error = [error]
         End Sub
 
-        Public ReadOnly Property Name As String
         Public ReadOnly Property [Error] As Exception
     End Class
 

@@ -80,16 +80,16 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             End Get
         End Property
 
-        Friend Function RunQuery(Of TResult)(name As String, body As Func(Of TResult)) As TResult
+        Friend Function RunQuery(Of TResult)(body As Func(Of TResult)) As TResult
             Dim hooks = HookRegistry.Find(Of IQueryHooks)(Owner)
             If hooks Is Nothing Then Return body()
-            hooks.Executing(Owner, New QueryExecutingDescriptor(name))
+            hooks.Executing(Owner, New QueryExecutingDescriptor())
             Try
                 Dim result = body()
-                hooks.Executed(Owner, New QueryExecutedDescriptor(name))
+                hooks.Executed(Owner, New QueryExecutedDescriptor())
                 Return result
             Catch ex As Exception
-                hooks.Failed(Owner, New QueryExecuteFailedDescriptor(name, ex))
+                hooks.Failed(Owner, New QueryExecuteFailedDescriptor(ex))
                 Throw
             End Try
         End Function
@@ -344,7 +344,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
             Dim kind = _name.Substring(cut + 1)
             If kind <> "Single" AndAlso kind <> "SingleOrDefault" Then Throw New NotSupportedException(_name)
             Dim target = DirectCast(_details.Sets.First(Function(s) s.Name = _name.Substring(0, cut)), EntitySet(Of TEntity))
-            Return target.ByKey(_name, args(0), kind = "Single")
+            Return target.ByKey(args(0), kind = "Single")
         End Function
 
         Public Structure Data

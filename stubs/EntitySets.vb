@@ -79,15 +79,15 @@ Namespace Microsoft.LightSwitch.Framework
         End Function
 
         Public Function Where(predicate As Func(Of TEntity, Boolean)) As IDataServiceQueryable(Of TEntity) Implements IDataServiceQueryable(Of TEntity).Where
-            Return New EntityQuery(Of TEntity)(Function() Query(_name, Function(items) items.Where(predicate).ToList()))
+            Return New EntityQuery(Of TEntity)(Function() Query(Function(items) items.Where(predicate).ToList()))
         End Function
 
         Public Function Count() As Integer Implements IDataServiceQueryable(Of TEntity).Count
-            Return Query(_name, Function(items) items.Count())
+            Return Query(Function(items) items.Count())
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of TEntity) Implements IEnumerable(Of TEntity).GetEnumerator
-            Return Query(_name, Function(items) items.ToList()).GetEnumerator()
+            Return Query(Function(items) items.ToList()).GetEnumerator()
         End Function
 
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -107,9 +107,9 @@ Namespace Microsoft.LightSwitch.Framework
         ''' Runs a read of the stored entities under the read permission, the set's filter and the
         ''' query hooks of the data service.
         ''' </summary>
-        Friend Function Query(Of TResult)(queryName As String, shape As Func(Of IEnumerable(Of TEntity), TResult)) As TResult
+        Friend Function Query(Of TResult)(shape As Func(Of IEnumerable(Of TEntity), TResult)) As TResult
             Service.EnsureLoaded()
-            Return Service.RunQuery(queryName,
+            Return Service.RunQuery(
                 Function()
                     Dim hooks = Service.SetHooks(Of TEntity)()
                     If hooks IsNot Nothing AndAlso Not hooks.CanRead(Service.Owner) Then
@@ -123,8 +123,8 @@ Namespace Microsoft.LightSwitch.Framework
         End Function
 
         ''' <summary>The entity with the given key: Single throws where there is none, SingleOrDefault gives Nothing.</summary>
-        Friend Function ByKey(queryName As String, key As Object, exact As Boolean) As TEntity
-            Return Query(queryName, Function(items) If(exact, items.Single(Function(e) Equals(KeyOf(e), key)), items.SingleOrDefault(Function(e) Equals(KeyOf(e), key))))
+        Friend Function ByKey(key As Object, exact As Boolean) As TEntity
+            Return Query(Function(items) If(exact, items.Single(Function(e) Equals(KeyOf(e), key)), items.SingleOrDefault(Function(e) Equals(KeyOf(e), key))))
         End Function
 
         Friend Sub Delete(e As TEntity)
