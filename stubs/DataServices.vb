@@ -283,15 +283,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
 
         Public Structure Data
             Implements ISlot
-            Private _value As Object
             Private Property Value As Object Implements ISlot.Value
-                Get
-                    Return _value
-                End Get
-                Set(v As Object)
-                    _value = v
-                End Set
-            End Property
         End Structure
 
         Public NotInheritable Class Entry
@@ -349,15 +341,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
 
         Public Structure Data
             Implements ISlot
-            Private _value As Object
             Private Property Value As Object Implements ISlot.Value
-                Get
-                    Return _value
-                End Get
-                Set(v As Object)
-                    _value = v
-                End Set
-            End Property
         End Structure
 
         Public NotInheritable Class Entry
