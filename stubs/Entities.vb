@@ -340,10 +340,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
 
     ''' <summary>A stored value, read and written through the implementation entity.</summary>
     Public NotInheritable Class EntityStorageProperty(Of TEntity As EntityObject(Of TEntity, TDetails), TDetails As {EntityDetails(Of TEntity, TDetails), New}, TValue)
-        Friend ReadOnly Owner As TDetails
-
-        Friend Sub New(owner As TDetails)
-            Me.Owner = owner
+        Friend Sub New()
         End Sub
 
         Public Structure Data
@@ -398,7 +395,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
             End Property
 
             Private Function GetItem(details As Object) As Object Implements IPropertyEntry.GetItem
-                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityStorageProperty(Of TEntity, TDetails, TValue)(DirectCast(details, TDetails)))
+                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityStorageProperty(Of TEntity, TDetails, TValue)())
             End Function
 
             Private Function GetBoxed(entity As Object) As Object Implements IPropertyEntry.GetBoxed
@@ -422,10 +419,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
 
     ''' <summary>A link to one other entity, kept by the implementation entities' relationship.</summary>
     Public NotInheritable Class EntityReferenceProperty(Of TEntity As EntityObject(Of TEntity, TDetails), TDetails As {EntityDetails(Of TEntity, TDetails), New}, TRef As Class)
-        Friend ReadOnly Owner As TDetails
-
-        Friend Sub New(owner As TDetails)
-            Me.Owner = owner
+        Friend Sub New()
         End Sub
 
         Public Structure Data
@@ -484,7 +478,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
             End Property
 
             Private Function GetItem(details As Object) As Object Implements IPropertyEntry.GetItem
-                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityReferenceProperty(Of TEntity, TDetails, TRef)(DirectCast(details, TDetails)))
+                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityReferenceProperty(Of TEntity, TDetails, TRef)())
             End Function
 
             Private Function GetBoxed(entity As Object) As Object Implements IPropertyEntry.GetBoxed
@@ -508,10 +502,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
 
     ''' <summary>The entities on the many side of a relationship.</summary>
     Public NotInheritable Class EntityCollectionProperty(Of TEntity As EntityObject(Of TEntity, TDetails), TDetails As {EntityDetails(Of TEntity, TDetails), New}, TItem As Class)
-        Friend ReadOnly Owner As TDetails
-
-        Friend Sub New(owner As TDetails)
-            Me.Owner = owner
+        Friend Sub New()
         End Sub
 
         Public Structure Data
@@ -560,7 +551,7 @@ Namespace Microsoft.LightSwitch.Details.Framework
             End Property
 
             Private Function GetItem(details As Object) As Object Implements IPropertyEntry.GetItem
-                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityCollectionProperty(Of TEntity, TDetails, TItem)(DirectCast(details, TDetails)))
+                Return Slot(Of TDetails, Data).Read(_stub, DirectCast(details, TDetails), Function() New EntityCollectionProperty(Of TEntity, TDetails, TItem)())
             End Function
 
             Private Function GetBoxed(entity As Object) As Object Implements IPropertyEntry.GetBoxed

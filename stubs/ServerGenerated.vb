@@ -35,10 +35,7 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
     Public MustInherit Class DataServiceImplementation(Of TObjectContext As Class)
         Implements IDataServiceImplementation, IImplementationFactory
 
-        Private ReadOnly _dataService As IDataService
-
         Protected Sub New(dataService As IDataService)
-            _dataService = dataService
         End Sub
 
         Protected Overridable Function CreateObject(type As Type) As Object
