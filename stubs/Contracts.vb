@@ -22,27 +22,15 @@ Namespace Microsoft.LightSwitch
         Function Count() As Integer
     End Interface
 
-    ''' <summary>Collects the errors that a property's Validate entry finds.</summary>
+    ''' <summary>Handed to a property's Validate entry.</summary>
     Public NotInheritable Class EntityValidationResultsBuilder
-        Friend ReadOnly Errors As New List(Of String)
-
         Friend Sub New()
-        End Sub
-
-        Public Sub AddPropertyError(message As String)
-            Errors.Add(message)
         End Sub
     End Class
 
-    ''' <summary>Collects the errors that an entity set's Validate hook finds.</summary>
+    ''' <summary>Handed to an entity set's Validate hook.</summary>
     Public NotInheritable Class EntitySetValidationResultsBuilder
-        Friend ReadOnly Errors As New List(Of String)
-
         Friend Sub New()
-        End Sub
-
-        Public Sub AddEntityError(message As String)
-            Errors.Add(message)
         End Sub
     End Class
 
@@ -86,13 +74,9 @@ Namespace Microsoft.LightSwitch.Server
         End Sub
     End Class
 
-    ''' <summary>What a failed query threw.</summary>
     Public NotInheritable Class QueryExecuteFailedDescriptor
-        Friend Sub New([error] As Exception)
-            Me.Error = [error]
+        Friend Sub New()
         End Sub
-
-        Public ReadOnly Property [Error] As Exception
     End Class
 
     ''' <summary>Handed to InitializingConnection when a context first reads the store.</summary>

@@ -89,13 +89,13 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
                 hooks.Executed(Owner, New QueryExecutedDescriptor())
                 Return result
             Catch ex As Exception
-                hooks.Failed(Owner, New QueryExecuteFailedDescriptor(ex))
+                hooks.Failed(Owner, New QueryExecuteFailedDescriptor())
                 Throw
             End Try
         End Function
 
         ''' <summary>
-        ''' Checks and validates every change, runs the before hooks, writes the store in one step,
+        ''' Checks every change and runs its Validate hooks, runs the before hooks, writes the store in one step,
         ''' then runs the after hooks. SaveChanges_Failed sees whatever goes wrong.
         ''' </summary>
         Friend Sub SaveChanges()
@@ -107,11 +107,9 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             End If
             If operation IsNot Nothing Then operation.Executing(Owner, args)
             Try
-                Dim errors As New List(Of String)
                 For Each s In Sets
-                    s.BeginSave(errors)
+                    s.BeginSave()
                 Next
-                If errors.Count > 0 Then Throw New InvalidOperationException("Validation failed. " & String.Join(" ", errors))
                 For Each s In Sets
                     s.RunHooks(True)
                 Next
@@ -237,10 +235,17 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
         End Function
     End Class
 
-    ''' <summary>The rows of every set, kept for the life of the process.</summary>
+    ''' <summary>The rows of every set, and the highest key each has held, kept for the life of the process.</summary>
     Friend NotInheritable Class MemoryStore
         Private Shared ReadOnly Gate As New Object()
         Private Shared ReadOnly Tables As New Dictionary(Of String, Dictionary(Of Object, Dictionary(Of String, Object)))
+        Private Shared ReadOnly Highest As New Dictionary(Of String, Integer)
+
+        Private Shared Function HighestKey(name As String) As Integer
+            Dim h As Integer
+            Highest.TryGetValue(name, h)
+            Return h
+        End Function
 
         Private Shared Function Table(name As String) As Dictionary(Of Object, Dictionary(Of String, Object))
             Dim t As Dictionary(Of Object, Dictionary(Of String, Object)) = Nothing
@@ -257,14 +262,34 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             End SyncLock
         End Function
 
-        ''' <summary>Keys are settled for every set before any row is written, so a refused save writes nothing.</summary>
+        ''' <summary>
+        ''' Keys are settled and rows written on copies of the tables, which take their place only when
+        ''' no row that goes is still referenced (the model's foreign keys): a refused save writes nothing.
+        ''' </summary>
         Friend Shared Sub Save(store As String, sets As IEnumerable(Of IEntitySetCore))
             SyncLock Gate
+                Dim before = sets.ToDictionary(Function(s) s, Function(s) Table(store & "/" & s.Name))
+                Dim after = sets.ToDictionary(Function(s) s, Function(s) New Dictionary(Of Object, Dictionary(Of String, Object))(before(s)))
                 For Each s In sets
-                    s.AssignKeys(Table(store & "/" & s.Name))
+                    s.AssignKeys(after(s), HighestKey(store & "/" & s.Name))
                 Next
                 For Each s In sets
-                    s.Write(Table(store & "/" & s.Name))
+                    s.Write(after(s))
+                Next
+                For Each s In sets
+                    For Each r In ImplementationShape.Of(s.ImplementationType).References
+                        Dim target = sets.First(Function(x) x.ImplementationType Is r.PropertyType)
+                        For Each row In after(s)
+                            Dim key = row.Value(r.Name)
+                            If key IsNot Nothing AndAlso before(target).ContainsKey(key) AndAlso Not after(target).ContainsKey(key) Then
+                                Throw New InvalidOperationException(target.Name & " " & key.ToString() & " is still referenced by " & s.Name & " " & row.Key.ToString() & ".")
+                            End If
+                        Next
+                    Next
+                Next
+                For Each s In sets
+                    Tables(store & "/" & s.Name) = after(s)
+                    Highest(store & "/" & s.Name) = after(s).Keys.Select(Function(k) Convert.ToInt32(k)).Concat({HighestKey(store & "/" & s.Name)}).Max()
                 Next
             End SyncLock
         End Sub

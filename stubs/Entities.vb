@@ -70,12 +70,10 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
     Friend Interface IEntityTypeEntry(Of TEntity As Class)
         Function CreateNew(entitySet As EntitySet(Of TEntity)) As TEntity
         Sub Created(entity As TEntity)
-        Function AllowSaveWithErrors(entity As TEntity) As Boolean
         ReadOnly Property Properties As IList(Of IPropertyEntry)
     End Interface
 
     Friend Interface IEntityDetailsCore
-        ReadOnly Property EntityObject As Object
         ReadOnly Property Implementation As IEntityImplementation
         Property State As EntityState
         Property OriginalKey As Object
@@ -176,12 +174,6 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             Entity.OnPropertyChanged(propertyName)
         End Sub
 
-        Private ReadOnly Property Core_EntityObject As Object Implements IEntityDetailsCore.EntityObject
-            Get
-                Return Entity
-            End Get
-        End Property
-
         Private ReadOnly Property Core_Implementation As IEntityImplementation Implements IEntityDetailsCore.Implementation
             Get
                 Return Implementation
@@ -206,18 +198,16 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             End Set
         End Property
 
-        ''' <summary>How to create an entity for a set, what to run after, and whether it may save with errors.</summary>
+        ''' <summary>How to create an entity for a set and what to run after.</summary>
         Public NotInheritable Class Entry
             Implements IEntityTypeEntry(Of TEntity)
 
             Private ReadOnly _createNew As Func(Of EntitySet(Of TEntity), TEntity)
             Private ReadOnly _created As Action(Of TEntity)
-            Private ReadOnly _allowSaveWithErrors As Func(Of TEntity, Boolean)
 
             Public Sub New(createNew As Func(Of EntitySet(Of TEntity), TEntity), created As Action(Of TEntity), allowSaveWithErrors As Func(Of TEntity, Boolean))
                 _createNew = createNew
                 _created = created
-                _allowSaveWithErrors = allowSaveWithErrors
                 EntityTypes.Register(GetType(TEntity), Me)
             End Sub
 
@@ -228,10 +218,6 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
             Private Sub Created(entity As TEntity) Implements IEntityTypeEntry(Of TEntity).Created
                 _created(entity)
             End Sub
-
-            Private Function AllowSaveWithErrors(entity As TEntity) As Boolean Implements IEntityTypeEntry(Of TEntity).AllowSaveWithErrors
-                Return _allowSaveWithErrors(entity)
-            End Function
 
             Private ReadOnly Property Properties As IList(Of IPropertyEntry) Implements IEntityTypeEntry(Of TEntity).Properties
                 Get

@@ -33,9 +33,9 @@ Namespace Microsoft.LightSwitch.Framework
         Sub LinkReferences(find As Func(Of Type, Object, Object))
         Function FindImplementation(key As Object) As Object
         Function FindEntity(key As Object) As Object
-        Sub BeginSave(errors As List(Of String))
+        Sub BeginSave()
         Sub RunHooks(before As Boolean)
-        Sub AssignKeys(table As Dictionary(Of Object, Dictionary(Of String, Object)))
+        Sub AssignKeys(table As Dictionary(Of Object, Dictionary(Of String, Object)), highest As Integer)
         Sub Write(table As Dictionary(Of Object, Dictionary(Of String, Object)))
         Sub AcceptChanges()
     End Interface
@@ -203,8 +203,8 @@ Namespace Microsoft.LightSwitch.Framework
             Return _entities.FirstOrDefault(Function(x) CoreOf(x).State <> EntityState.Deleted AndAlso CoreOf(x).State <> EntityState.Added AndAlso Equals(KeyOf(x), key))
         End Function
 
-        ''' <summary>Records the pending changes, checks each against its permission and validates it.</summary>
-        Private Sub BeginSave(errors As List(Of String)) Implements IEntitySetCore.BeginSave
+        ''' <summary>Records the pending changes, checks each against its permission and runs its Validate hooks.</summary>
+        Private Sub BeginSave() Implements IEntitySetCore.BeginSave
             _saving = (From e In _entities Let s = CoreOf(e).State Where s <> EntityState.Unchanged
                        Select New KeyValuePair(Of TEntity, EntityState)(e, s)).ToList()
             Dim hooks = Service.SetHooks(Of TEntity)()
@@ -222,10 +222,6 @@ Namespace Microsoft.LightSwitch.Framework
                 Next
                 Dim setResults As New EntitySetValidationResultsBuilder()
                 If hooks IsNot Nothing Then hooks.Validate(owner, e, setResults)
-                Dim found = propertyResults.Errors.Concat(setResults.Errors).ToList()
-                If found.Count > 0 AndAlso Not _type.AllowSaveWithErrors(e) Then
-                    errors.AddRange(found.Select(Function(m) _name & ": " & m))
-                End If
             Next
         End Sub
 
@@ -250,9 +246,10 @@ Namespace Microsoft.LightSwitch.Framework
         End Sub
 
         ''' <summary>
-        ''' A read-only key gets the next free one; a key the caller gives must not be taken.
+        ''' A read-only key gets one more than the highest the set has held, so none is given twice;
+        ''' a key the caller gives must not be taken.
         ''' </summary>
-        Private Sub AssignKeys(table As Dictionary(Of Object, Dictionary(Of String, Object))) Implements IEntitySetCore.AssignKeys
+        Private Sub AssignKeys(table As Dictionary(Of Object, Dictionary(Of String, Object)), highest As Integer) Implements IEntitySetCore.AssignKeys
             Dim taken As New HashSet(Of Object)(table.Keys)
             For Each change In _saving.Where(Function(c) c.Value <> EntityState.Added)
                 taken.Remove(CoreOf(change.Key).OriginalKey)
@@ -262,7 +259,7 @@ Namespace Microsoft.LightSwitch.Framework
             For Each change In _saving.Where(Function(c) c.Value <> EntityState.Deleted)
                 Dim core = CoreOf(change.Key)
                 If change.Value = EntityState.Added AndAlso generated Then
-                    Dim next_ = If(taken.Count = 0, 1, taken.Max(Function(k) Convert.ToInt32(k)) + 1)
+                    Dim next_ = Math.Max(highest, If(taken.Count = 0, 0, taken.Max(Function(k) Convert.ToInt32(k)))) + 1
                     _shape.Key.SetValue(core.Implementation, Convert.ChangeType(next_, _shape.Key.PropertyType))
                 End If
                 Dim key = KeyOf(change.Key)
@@ -271,11 +268,13 @@ Namespace Microsoft.LightSwitch.Framework
             Next
         End Sub
 
+        ''' <summary>Removes the original rows of every change before writing any, so a key can pass from one row to another.</summary>
         Private Sub Write(table As Dictionary(Of Object, Dictionary(Of String, Object))) Implements IEntitySetCore.Write
-            For Each change In _saving
-                Dim core = CoreOf(change.Key)
-                If change.Value <> EntityState.Added Then table.Remove(core.OriginalKey)
-                If change.Value <> EntityState.Deleted Then table(KeyOf(change.Key)) = _shape.ToRow(core.Implementation)
+            For Each change In _saving.Where(Function(c) c.Value <> EntityState.Added)
+                table.Remove(CoreOf(change.Key).OriginalKey)
+            Next
+            For Each change In _saving.Where(Function(c) c.Value <> EntityState.Deleted)
+                table(KeyOf(change.Key)) = _shape.ToRow(CoreOf(change.Key).Implementation)
             Next
         End Sub
 

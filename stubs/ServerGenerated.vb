@@ -138,10 +138,11 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
             End Select
         End Function
 
+        ''' <summary>The body as sent: strings that look like dates stay strings until a property's type reads them.</summary>
         Private Shared Function ReadBody(request As HttpRequest) As JObject
-            Using reader As New IO.StreamReader(request.InputStream)
+            Using reader As New Newtonsoft.Json.JsonTextReader(New IO.StreamReader(request.InputStream)) With {.DateParseHandling = Newtonsoft.Json.DateParseHandling.None}
                 Try
-                    Return JObject.Parse(reader.ReadToEnd())
+                    Return JObject.Load(reader)
                 Catch ex As Newtonsoft.Json.JsonException
                     Throw New HttpException(400, ex.Message)
                 End Try
@@ -196,7 +197,7 @@ Namespace Microsoft.LightSwitch.ServerGenerated.Implementation
                     End If
                     p.SetBoxed(entity, target)
                 Else
-                    p.SetBoxed(entity, value.Value.ToObject(p.ValueType))
+                    p.SetBoxed(entity, value.Value.ToObject(p.ValueType, New Newtonsoft.Json.JsonSerializer()))
                 End If
             Next
         End Sub

@@ -92,14 +92,14 @@ Public Class EventsDataServiceTests
 
     <Fact>
     Public Sub PutChangesTheGivenProperties()
-        Dim item = Post("/EventsData.svc/EventItems", "{""EventName"":""Fair"",""Notes"":""kept""}")
+        Dim item = Post("/EventsData.svc/EventItems", "{""EventName"":""Fair"",""Notes"":""2026-12-20T10:00:00""}")
         Dim r = Send("PUT", "/EventsData.svc/EventItems(" & item("ID").ToString() & ")", "{""EventName"":""Winter fair""}")
 
         Assert.Equal(200, r.Status)
         Using context = ServerApplicationContext.CreateContext()
             Dim stored = context.DataWorkspace.EventsData.EventItems_Single(item("ID").Value(Of Integer)())
             Assert.Equal("Winter fair", stored.EventName)
-            Assert.Equal("kept", stored.Notes)
+            Assert.Equal("2026-12-20T10:00:00", stored.Notes)
         End Using
     End Sub
 

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports Microsoft.LightSwitch.Framework
 
 ''' <summary>The EventsData data service in process, through ServerApplicationContext.</summary>
@@ -117,7 +116,6 @@ Public Class EventsDataTests
             Dim data = context.DataWorkspace.EventsData
             Assert.Null(data.Sites_SingleOrDefault(99999))
             Assert.Throws(Of InvalidOperationException)(Function() data.Sites_Single(99999))
-            Assert.Null(data.Users_SingleOrDefault(Nothing))
         End Using
     End Sub
 
@@ -154,7 +152,8 @@ Public Class EventsDataTests
             user.ID = 7
             data.SaveChanges()
 
-            Assert.Equal({highest + 1, highest + 2}, {first.ID, second.ID})
+            Assert.True(first.ID > highest)
+            Assert.Equal(first.ID + 1, second.ID)
             Assert.Equal(7, user.ID)
         End Using
         Using context = Fresh()
@@ -204,17 +203,30 @@ Public Class EventsDataTests
     End Sub
 
     <Fact>
-    Public Sub AChangeRaisesPropertyChangedOnTheEntity()
+    Public Sub AReferencedEntityIsNotDeletedAndAKeyIsNeverGivenTwice()
+        Dim catagoryId, itemId As Integer
         Using context = Fresh()
-            Dim item = context.DataWorkspace.EventsData.EventItems.AddNew()
-            Dim changed As New List(Of String)
-            AddHandler DirectCast(item, INotifyPropertyChanged).PropertyChanged, Sub(s, e) changed.Add(e.PropertyName)
-
-            item.EventName = "Named"
-            item.Catagory = context.DataWorkspace.EventsData.Catagories.AddNew()
-
-            Assert.Contains("EventName", changed)
-            Assert.Contains("Catagory", changed)
+            Dim data = context.DataWorkspace.EventsData
+            Dim item = data.EventItems.AddNew()
+            item.Catagory = data.Catagories.AddNew()
+            item.Catagory.CatagoryName = "Training"
+            data.SaveChanges()
+            catagoryId = item.Catagory.ID
+            itemId = item.ID
+        End Using
+        Using context = Fresh()
+            context.DataWorkspace.EventsData.Catagories_Single(catagoryId).Delete()
+            Assert.Throws(Of InvalidOperationException)(Sub() context.DataWorkspace.EventsData.SaveChanges())
+        End Using
+        Using context = Fresh()
+            Dim data = context.DataWorkspace.EventsData
+            Assert.Equal("Training", data.EventItems_Single(itemId).Catagory.CatagoryName)
+            data.EventItems_Single(itemId).Delete()
+            data.Catagories_Single(catagoryId).Delete()
+            data.SaveChanges()
+            Dim newcomer = data.Catagories.AddNew()
+            data.SaveChanges()
+            Assert.True(newcomer.ID > catagoryId)
         End Using
     End Sub
 

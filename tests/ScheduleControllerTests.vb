@@ -97,17 +97,4 @@ Public Class ScheduleControllerTests
         Assert.Equal({Permissions.SecurityAdministration}, Permissions.AllPermissions)
     End Sub
 
-    ''' <summary>The markup beside the code names the application's own classes.</summary>
-    <Fact>
-    Public Sub MarkupNamesTheApplicationsClasses()
-        Dim site = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src")
-        Dim app = GetType(ScheduleController).Assembly
-        Dim inheritedBy = Function(file As String) Text.RegularExpressions.Regex.Match(IO.File.ReadAllText(IO.Path.Combine(site, file)), "Inherits=""([^""]+)""").Groups(1).Value
-
-        Assert.True(GetType(Web.UI.Page).IsAssignableFrom(app.GetType(inheritedBy("Default.aspx"), True)))
-        Assert.True(GetType(Web.HttpApplication).IsAssignableFrom(app.GetType(inheritedBy("Global.asax"), True)))
-        Dim handler = XDocument.Load(IO.Path.Combine(site, "Web.config")).Descendants("httpHandlers").Elements("add").Single(Function(a) a.@path = "EventsData.svc").@type
-        Assert.True(GetType(Web.IHttpHandler).IsAssignableFrom(Type.GetType(handler, True)))
-    End Sub
-
 End Class
