@@ -268,10 +268,11 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
         ''' </summary>
         Friend Shared Sub Save(store As String, sets As IEnumerable(Of IEntitySetCore))
             SyncLock Gate
-                Dim before = sets.ToDictionary(Function(s) s, Function(s) Table(store & "/" & s.Name))
+                Dim tableName = Function(s As IEntitySetCore) store & "/" & s.Name
+                Dim before = sets.ToDictionary(Function(s) s, Function(s) Table(tableName(s)))
                 Dim after = sets.ToDictionary(Function(s) s, Function(s) New Dictionary(Of Object, Dictionary(Of String, Object))(before(s)))
                 For Each s In sets
-                    s.AssignKeys(after(s), HighestKey(store & "/" & s.Name))
+                    s.AssignKeys(after(s), HighestKey(tableName(s)))
                 Next
                 For Each s In sets
                     s.Write(after(s))
@@ -288,8 +289,8 @@ Namespace Microsoft.LightSwitch.Details.Framework.Base
                     Next
                 Next
                 For Each s In sets
-                    Tables(store & "/" & s.Name) = after(s)
-                    Highest(store & "/" & s.Name) = after(s).Keys.Select(Function(k) Convert.ToInt32(k)).Concat({HighestKey(store & "/" & s.Name)}).Max()
+                    Highest(tableName(s)) = Math.Max(HighestKey(tableName(s)), after(s).Keys.Select(Function(k) Convert.ToInt32(k)).DefaultIfEmpty(0).Max())
+                    Tables(tableName(s)) = after(s)
                 Next
             End SyncLock
         End Sub
