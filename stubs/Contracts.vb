@@ -18,7 +18,7 @@ Namespace Microsoft.LightSwitch
     ''' <summary>A query over a set or a collection that can be narrowed before it is read.</summary>
     Public Interface IDataServiceQueryable(Of T)
         Inherits IEnumerable(Of T)
-        Function Where(predicate As Func(Of T, Boolean)) As IDataServiceQueryable(Of T)
+        Function Where(predicate As Linq.Expressions.Expression(Of Func(Of T, Boolean))) As IDataServiceQueryable(Of T)
         Function Count() As Integer
     End Interface
 

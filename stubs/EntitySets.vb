@@ -78,8 +78,8 @@ Namespace Microsoft.LightSwitch.Framework
             Return e
         End Function
 
-        Public Function Where(predicate As Func(Of TEntity, Boolean)) As IDataServiceQueryable(Of TEntity) Implements IDataServiceQueryable(Of TEntity).Where
-            Return New EntityQuery(Of TEntity)(Function() Query(Function(items) items.Where(predicate).ToList()))
+        Public Function Where(predicate As Linq.Expressions.Expression(Of Func(Of TEntity, Boolean))) As IDataServiceQueryable(Of TEntity) Implements IDataServiceQueryable(Of TEntity).Where
+            Return New EntityQuery(Of TEntity)(Function() Query(Function(items) items.Where(predicate.Compile()).ToList()))
         End Function
 
         Public Function Count() As Integer Implements IDataServiceQueryable(Of TEntity).Count
@@ -321,8 +321,8 @@ Namespace Microsoft.LightSwitch.Framework
             _source = source
         End Sub
 
-        Public Function Where(predicate As Func(Of T, Boolean)) As IDataServiceQueryable(Of T) Implements IDataServiceQueryable(Of T).Where
-            Return New EntityQuery(Of T)(Function() _source().Where(predicate).ToList())
+        Public Function Where(predicate As Linq.Expressions.Expression(Of Func(Of T, Boolean))) As IDataServiceQueryable(Of T) Implements IDataServiceQueryable(Of T).Where
+            Return New EntityQuery(Of T)(Function() _source().Where(predicate.Compile()).ToList())
         End Function
 
         Public Function Count() As Integer Implements IDataServiceQueryable(Of T).Count

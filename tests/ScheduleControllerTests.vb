@@ -68,17 +68,20 @@ Public Class ScheduleControllerTests
     <Fact>
     Public Sub BatchAddsChangesAndDeletes()
         Dim changing = Insert("Old name", New Date(2026, 12, 23, 8, 0, 0, DateTimeKind.Utc))
+        Dim alsoChanging = Insert("Other old name", New Date(2026, 12, 23, 10, 0, 0, DateTimeKind.Utc))
         Dim deleting = Insert("Dropped", New Date(2026, 12, 23, 9, 0, 0, DateTimeKind.Utc))
         Dim before = _controller.GetData().Select(Function(e) e.Id).ToList()
 
         Dim result = _controller.Crud(New ScheduleController.EditParams With {
             .action = "batch",
-            .added = New List(Of FormModel) From {Model("New one", New Date(2026, 12, 24, 8, 0, 0, DateTimeKind.Utc))},
-            .changed = New List(Of FormModel) From {Model("New name", New Date(2026, 12, 23, 8, 0, 0, DateTimeKind.Utc), changing.Id)},
+            .added = New List(Of FormModel) From {Model("New one", New Date(2026, 12, 24, 8, 0, 0, DateTimeKind.Utc)), Model("Another new one", New Date(2026, 12, 24, 9, 0, 0, DateTimeKind.Utc))},
+            .changed = New List(Of FormModel) From {Model("New name", New Date(2026, 12, 23, 8, 0, 0, DateTimeKind.Utc), changing.Id), Model("Other new name", New Date(2026, 12, 23, 10, 0, 0, DateTimeKind.Utc), alsoChanging.Id)},
             .deleted = New List(Of FormModel) From {deleting}})
 
         Assert.Single(result, Function(e) Not before.Contains(e.Id) AndAlso e.Subject = "New one")
+        Assert.Single(result, Function(e) Not before.Contains(e.Id) AndAlso e.Subject = "Another new one")
         Assert.Equal("New name", result.Single(Function(e) e.Id = changing.Id).Subject)
+        Assert.Equal("Other new name", result.Single(Function(e) e.Id = alsoChanging.Id).Subject)
         Assert.DoesNotContain(result, Function(e) e.Id = deleting.Id)
         Assert.Equal(result.Select(Function(e) e.Id), _controller.GetData().Select(Function(e) e.Id))
     End Sub

@@ -57,78 +57,83 @@ Namespace WebApi
                 ' Each branch saves on its own. In a batch, the insert is committed before the
                 ' deletes and updates run.
                 If (param.action = "insert") OrElse (param.action = "batch" AndAlso param.added.Count > 0) Then
-                    ' Typed as Object, so member access on value is late-bound and resolved only
-                    ' at run time.
-                    Dim value As Object
+                    ' Each value is typed as Object, so member access on it is late-bound and resolved
+                    ' only at run time.
+                    Dim values As IEnumerable(Of FormModel)
                     If param.action <> "insert" Then
-                        value = param.added.ToList()(0)
+                        values = param.added.ToList()
                     Else
-                        value = param.value
+                        values = {param.value}
                     End If
-                    ' Incoming times become server local time before saving, reversing the UTC
-                    ' conversion in GetData. A DateTime of unspecified kind is taken as UTC here,
-                    ' so 08:00Z is stored as 10:00 on a UTC+2 server.
-                    Dim dateValue As DateTime = Convert.ToDateTime(value.StartTime)
-                    Dim toDate As DateTime = dateValue.ToLocalTime()
-                    dateValue = Convert.ToDateTime(value.EndTime)
-                    Dim tillDate As DateTime = dateValue.ToLocalTime()
-
-                    Dim DBoard As ScheduleEventTest
-                    DBoard = context.DataWorkspace.EventsData.ScheduleEventTests.AddNew()
-                    If True Then
-                        DBoard.StartTime = toDate
-                        DBoard.EndTime = tillDate
-                        DBoard.Subject = value.Subject
-                        ' A missing flag stays Nothing rather than becoming False.
-                        DBoard.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
-                        DBoard.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
-                        DBoard.RecurrenceRule = value.RecurrenceRule
-                        DBoard.StartTimeZone = value.StartTimeZone
-                        DBoard.EndTimeZone = value.EndTimeZone
-                    End If
-                    context.DataWorkspace.EventsData.SaveChanges()
-                End If
-                If (param.action = "batch" AndAlso param.deleted.Count > 0) OrElse (param.action = "remove") Then
-                    If (param.action = "remove") Then
-                        ' The whole table is loaded and filtered in memory. A non-numeric key
-                        ' makes Convert.ToInt32 throw.
-                        context.DataWorkspace.EventsData.ScheduleEventTests.ToList().Where(Function(p) p.Id = Convert.ToInt32(param.key)).FirstOrDefault().Delete()
-                    Else
-                        For Each targetData As FormModel In param.deleted
-                            context.DataWorkspace.EventsData.ScheduleEventTests.ToList().Where(Function(p) p.Id = Convert.ToInt32(targetData.Id)).FirstOrDefault().Delete()
-                        Next
-                    End If
-                    context.DataWorkspace.EventsData.SaveChanges()
-                End If
-                If (param.action = "batch" AndAlso param.changed.Count > 0) OrElse (param.action = "update") Then
-                    Dim value As Object
-                    If param.action <> "update" Then
-                        value = param.changed.ToList()(0)
-                    Else
-                        value = param.value
-                    End If
-                    Dim query As Object = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = Convert.ToInt32(value.Id))
-                    ' When no stored event has this Id, nothing changes, but SaveChanges still
-                    ' runs.
-                    If query.Count > 0 Then
+                    For Each value As Object In values
+                        ' Incoming times become server local time before saving, reversing the UTC
+                        ' conversion in GetData. A DateTime of unspecified kind is taken as UTC here,
+                        ' so 08:00Z is stored as 10:00 on a UTC+2 server.
                         Dim dateValue As DateTime = Convert.ToDateTime(value.StartTime)
                         Dim toDate As DateTime = dateValue.ToLocalTime()
                         dateValue = Convert.ToDateTime(value.EndTime)
                         Dim tillDate As DateTime = dateValue.ToLocalTime()
 
                         Dim DBoard As ScheduleEventTest
-                        DBoard = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = Convert.ToInt32(value.Id)).Single
+                        DBoard = context.DataWorkspace.EventsData.ScheduleEventTests.AddNew()
                         If True Then
                             DBoard.StartTime = toDate
                             DBoard.EndTime = tillDate
                             DBoard.Subject = value.Subject
+                            ' A missing flag stays Nothing rather than becoming False.
                             DBoard.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
                             DBoard.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
                             DBoard.RecurrenceRule = value.RecurrenceRule
                             DBoard.StartTimeZone = value.StartTimeZone
                             DBoard.EndTimeZone = value.EndTimeZone
                         End If
+                    Next
+                    context.DataWorkspace.EventsData.SaveChanges()
+                End If
+                If (param.action = "batch" AndAlso param.deleted.Count > 0) OrElse (param.action = "remove") Then
+                    If (param.action = "remove") Then
+                        ' The whole table is loaded and filtered in memory. A non-numeric key
+                        ' makes Convert.ToInt32 throw.
+                        context.DataWorkspace.EventsData.ScheduleEventTests.ToList().Where(Function(p) p.Id = Convert.ToInt32(param.key)).FirstOrDefault()?.Delete()
+                    Else
+                        For Each targetData As FormModel In param.deleted
+                            context.DataWorkspace.EventsData.ScheduleEventTests.ToList().Where(Function(p) p.Id = Convert.ToInt32(targetData.Id)).FirstOrDefault()?.Delete()
+                        Next
                     End If
+                    context.DataWorkspace.EventsData.SaveChanges()
+                End If
+                If (param.action = "batch" AndAlso param.changed.Count > 0) OrElse (param.action = "update") Then
+                    Dim values As IEnumerable(Of FormModel)
+                    If param.action <> "update" Then
+                        values = param.changed.ToList()
+                    Else
+                        values = {param.value}
+                    End If
+                    For Each value As Object In values
+                        Dim id As Integer = Convert.ToInt32(value.Id)
+                        Dim query As Object = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = id)
+                        ' When no stored event has this Id, nothing changes, but SaveChanges still
+                        ' runs.
+                        If query.Count > 0 Then
+                            Dim dateValue As DateTime = Convert.ToDateTime(value.StartTime)
+                            Dim toDate As DateTime = dateValue.ToLocalTime()
+                            dateValue = Convert.ToDateTime(value.EndTime)
+                            Dim tillDate As DateTime = dateValue.ToLocalTime()
+
+                            Dim DBoard As ScheduleEventTest
+                            DBoard = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = id).Single
+                            If True Then
+                                DBoard.StartTime = toDate
+                                DBoard.EndTime = tillDate
+                                DBoard.Subject = value.Subject
+                                DBoard.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
+                                DBoard.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
+                                DBoard.RecurrenceRule = value.RecurrenceRule
+                                DBoard.StartTimeZone = value.StartTimeZone
+                                DBoard.EndTimeZone = value.EndTimeZone
+                            End If
+                        End If
+                    Next
                     context.DataWorkspace.EventsData.SaveChanges()
                 End If
             End Using
