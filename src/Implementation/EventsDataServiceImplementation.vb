@@ -113,9 +113,7 @@ Public Class __DataServiceFactory
 
     Protected Overrides Function CreateDataServiceImplementation(Of TDataService As {Microsoft.LightSwitch.IDataService, Class})(dataService As TDataService) As Microsoft.LightSwitch.Internal.IDataServiceImplementation
         If GetType(TDataService).Equals(GetType(LightSwitchApplication.EventsDataService)) Then
-            ' The type check above guarantees that dataService is an EventsDataService, so the
-            ' cast to IDataService succeeds.
-            Return New LightSwitchApplication.Implementation.EventsDataServiceImplementation(CType(CType(dataService, Object), Microsoft.LightSwitch.IDataService))
+            Return New LightSwitchApplication.Implementation.EventsDataServiceImplementation(dataService)
         Else
             Return MyBase.CreateDataServiceImplementation(Of TDataService)(dataService)
         End If

@@ -168,9 +168,9 @@ Namespace Implementation
         Public Shared Function CreateScheduleEvent(id As Integer) As ScheduleEvent
             ' Only the key is set. Every other column is declared nullable, so an entity with just
             ' an ID is complete.
-            Dim global_scheduleEvent As New ScheduleEvent()
-            global_scheduleEvent.ID = id
-            Return global_scheduleEvent
+            Dim newScheduleEvent As New ScheduleEvent()
+            newScheduleEvent.ID = id
+            Return newScheduleEvent
         End Function
 
 #End Region

@@ -140,9 +140,9 @@ Namespace Implementation
         Public Shared Function CreateScheduleEventTest(id As Integer) As ScheduleEventTest
             ' Sets only the key. Every other column is nullable, so this alone makes a complete
             ' entity.
-            Dim global_scheduleEventTest As New ScheduleEventTest()
-            global_scheduleEventTest.Id = id
-            Return global_scheduleEventTest
+            Dim newScheduleEventTest As New ScheduleEventTest()
+            newScheduleEventTest.Id = id
+            Return newScheduleEventTest
         End Function
 
 #End Region

@@ -72,10 +72,10 @@ Namespace Implementation
         '''</summary>
         Public Shared Function CreateSite(id As Integer, siteName As String) As Site
             ' SiteName is declared non-nullable, so the factory takes it along with the key.
-            Dim global_site As New Site()
-            global_site.ID = id
-            global_site.SiteName = siteName
-            Return global_site
+            Dim newSite As New Site()
+            newSite.ID = id
+            newSite.SiteName = siteName
+            Return newSite
         End Function
 
 #End Region

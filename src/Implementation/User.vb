@@ -81,11 +81,11 @@ Namespace Implementation
         Public Shared Function CreateUser(id As Integer, userName As String, permLevel As String) As User
             ' UserName and PermLevel are declared non-nullable, so the factory requires all three
             ' values.
-            Dim global_user As New User()
-            global_user.ID = id
-            global_user.UserName = userName
-            global_user.PermLevel = permLevel
-            Return global_user
+            Dim newUser As New User()
+            newUser.ID = id
+            newUser.UserName = userName
+            newUser.PermLevel = permLevel
+            Return newUser
         End Function
 
 #End Region
