@@ -34,8 +34,8 @@ Namespace WebApi
             Using context As ServerApplicationContext = LightSwitchApplication.ServerApplicationContext.CreateContext()
                 ' ToList ends the store query, so building each FormModel and converting its times
                 ' happen in memory.
-                Dim result As List(Of FormModel) = (From app In context.DataWorkspace.EventsData.ScheduleEventTests
-                                                    Select app.Id, app.Subject, app.StartTime, app.EndTime, app.AllDay, app.Recurrence, app.RecurrenceRule, app.StartTimeZone, app.EndTimeZone).ToList.Select(Function(app) New FormModel With {
+                Return (From app In context.DataWorkspace.EventsData.ScheduleEventTests
+                        Select app.Id, app.Subject, app.StartTime, app.EndTime, app.AllDay, app.Recurrence, app.RecurrenceRule, app.StartTimeZone, app.EndTimeZone).ToList.Select(Function(app) New FormModel With {
                                                 .Id = app.Id,
                                                 .Subject = app.Subject,
                                                 .StartTime = Convert.ToDateTime(app.StartTime).ToUniversalTime(),
@@ -45,14 +45,11 @@ Namespace WebApi
                                                 .RecurrenceRule = app.RecurrenceRule,
                                                 .StartTimeZone = app.StartTimeZone,
                                                 .EndTimeZone = app.EndTimeZone}).ToList()
-
-                Return result
             End Using
         End Function
 
         <AcceptVerbs("POST"), ActionName("Crud")>
         Public Function Crud(param As EditParams) As List(Of FormModel)
-            Dim result As List(Of FormModel)
             Using context As ServerApplicationContext = LightSwitchApplication.ServerApplicationContext.CreateContext()
                 ' Each branch saves on its own. In a batch, the insert is committed before the
                 ' deletes and updates run.
@@ -61,7 +58,7 @@ Namespace WebApi
                     ' only at run time.
                     Dim values As IEnumerable(Of FormModel)
                     If param.action <> "insert" Then
-                        values = param.added.ToList()
+                        values = param.added
                     Else
                         values = {param.value}
                     End If
@@ -69,24 +66,19 @@ Namespace WebApi
                         ' Incoming times become server local time before saving, reversing the UTC
                         ' conversion in GetData. A DateTime of unspecified kind is taken as UTC here,
                         ' so 08:00Z is stored as 10:00 on a UTC+2 server.
-                        Dim dateValue As DateTime = Convert.ToDateTime(value.StartTime)
-                        Dim toDate As DateTime = dateValue.ToLocalTime()
-                        dateValue = Convert.ToDateTime(value.EndTime)
-                        Dim tillDate As DateTime = dateValue.ToLocalTime()
+                        Dim startTime As DateTime = Convert.ToDateTime(value.StartTime).ToLocalTime()
+                        Dim endTime As DateTime = Convert.ToDateTime(value.EndTime).ToLocalTime()
 
-                        Dim DBoard As ScheduleEventTest
-                        DBoard = context.DataWorkspace.EventsData.ScheduleEventTests.AddNew()
-                        If True Then
-                            DBoard.StartTime = toDate
-                            DBoard.EndTime = tillDate
-                            DBoard.Subject = value.Subject
-                            ' A missing flag stays Nothing rather than becoming False.
-                            DBoard.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
-                            DBoard.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
-                            DBoard.RecurrenceRule = value.RecurrenceRule
-                            DBoard.StartTimeZone = value.StartTimeZone
-                            DBoard.EndTimeZone = value.EndTimeZone
-                        End If
+                        Dim storedEvent As ScheduleEventTest = context.DataWorkspace.EventsData.ScheduleEventTests.AddNew()
+                        storedEvent.StartTime = startTime
+                        storedEvent.EndTime = endTime
+                        storedEvent.Subject = value.Subject
+                        ' A missing flag stays Nothing rather than becoming False.
+                        storedEvent.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
+                        storedEvent.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
+                        storedEvent.RecurrenceRule = value.RecurrenceRule
+                        storedEvent.StartTimeZone = value.StartTimeZone
+                        storedEvent.EndTimeZone = value.EndTimeZone
                     Next
                     context.DataWorkspace.EventsData.SaveChanges()
                 End If
@@ -105,7 +97,7 @@ Namespace WebApi
                 If (param.action = "batch" AndAlso param.changed.Count > 0) OrElse (param.action = "update") Then
                     Dim values As IEnumerable(Of FormModel)
                     If param.action <> "update" Then
-                        values = param.changed.ToList()
+                        values = param.changed
                     Else
                         values = {param.value}
                     End If
@@ -115,23 +107,18 @@ Namespace WebApi
                         ' When no stored event has this Id, nothing changes, but SaveChanges still
                         ' runs.
                         If query.Count > 0 Then
-                            Dim dateValue As DateTime = Convert.ToDateTime(value.StartTime)
-                            Dim toDate As DateTime = dateValue.ToLocalTime()
-                            dateValue = Convert.ToDateTime(value.EndTime)
-                            Dim tillDate As DateTime = dateValue.ToLocalTime()
+                            Dim startTime As DateTime = Convert.ToDateTime(value.StartTime).ToLocalTime()
+                            Dim endTime As DateTime = Convert.ToDateTime(value.EndTime).ToLocalTime()
 
-                            Dim DBoard As ScheduleEventTest
-                            DBoard = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = id).Single
-                            If True Then
-                                DBoard.StartTime = toDate
-                                DBoard.EndTime = tillDate
-                                DBoard.Subject = value.Subject
-                                DBoard.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
-                                DBoard.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
-                                DBoard.RecurrenceRule = value.RecurrenceRule
-                                DBoard.StartTimeZone = value.StartTimeZone
-                                DBoard.EndTimeZone = value.EndTimeZone
-                            End If
+                            Dim storedEvent As ScheduleEventTest = (From p As ScheduleEventTest In context.DataWorkspace.EventsData.ScheduleEventTests Where p.Id = id).Single
+                            storedEvent.StartTime = startTime
+                            storedEvent.EndTime = endTime
+                            storedEvent.Subject = value.Subject
+                            storedEvent.Recurrence = If(value.Recurrence Is Nothing, Nothing, CType(value.Recurrence, Boolean?))
+                            storedEvent.AllDay = If(value.AllDay Is Nothing, Nothing, CType(value.AllDay, Boolean?))
+                            storedEvent.RecurrenceRule = value.RecurrenceRule
+                            storedEvent.StartTimeZone = value.StartTimeZone
+                            storedEvent.EndTimeZone = value.EndTimeZone
                         End If
                     Next
                     context.DataWorkspace.EventsData.SaveChanges()
@@ -139,8 +126,7 @@ Namespace WebApi
             End Using
             ' GetData opens a fresh context after this one is disposed, so the list it returns
             ' includes the changes just saved.
-            result = GetData()
-            Return result
+            Return GetData()
         End Function
 
         ''' <summary>
