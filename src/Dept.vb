@@ -157,9 +157,7 @@ Public NotInheritable Class Dept
         Private Shared Function __Dept_AllowSaveWithErrors(e As Dept) As Boolean
             ' This hook always returns False, so it never lets a Dept that has validation errors
             ' be saved.
-            Dim r = False
-
-            Return r
+            Return False
         End Function
 
         ''' <summary>
@@ -280,9 +278,7 @@ Public NotInheritable Class Dept
             Private Shared Function _ID_ComputeIsReadOnly(e As Dept) As Boolean
                 ' This hook always returns False for ID. ID is read-only on Dept because it has no
                 ' setter, not because of this result.
-                Dim r = False
-
-                Return r
+                Return False
             End Function
     
             ''' <summary>Validates an instance of Dept</summary>
@@ -313,9 +309,7 @@ Public NotInheritable Class Dept
             Private Shared Function _DepartmentName_ComputeIsReadOnly(e As Dept) As Boolean
                 ' This hook always returns False, so DepartmentName is never computed as read-only
                 ' here.
-                Dim r = False
-
-                Return r
+                Return False
             End Function
     
             ''' <summary>Validates an instance of Dept</summary>

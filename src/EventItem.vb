@@ -351,8 +351,7 @@ Public NotInheritable Class EventItem
         Private Shared Function __EventItem_AllowSaveWithErrors(e As EventItem) As Boolean
             ' This always returns False, so the entry never allows an item with validation
             ' errors to be saved.
-            Dim result As Boolean = False
-            Return result
+            Return False
         End Function
 
         ''' <summary>
@@ -581,8 +580,7 @@ Public NotInheritable Class EventItem
             Private Shared Function _ID_ComputeIsReadOnly(e As EventItem) As Boolean
                 ' This always returns False, so the property is never marked read-only by this
                 ' callback. The same holds for every property in this class.
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             ''' <summary>
@@ -604,8 +602,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _EventName_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _EventName_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -629,8 +626,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _EventDate_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _EventDate_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -656,8 +652,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyResidentLeaders_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyResidentLeaders_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -679,8 +674,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyTenants_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyTenants_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -702,8 +696,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyVolunteers_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyVolunteers_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -725,8 +718,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyVolunteerHrs_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyVolunteerHrs_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -748,8 +740,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _Notes_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _Notes_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -771,8 +762,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _fUser_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _fUser_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -794,8 +784,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyBoardMembers_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyBoardMembers_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -817,8 +806,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QTYBoardMemberHrs_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QTYBoardMemberHrs_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -840,8 +828,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyStaff_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyStaff_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -863,8 +850,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QTYStaffHrs_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QTYStaffHrs_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -886,8 +872,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyCommPresenter_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyCommPresenter_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -909,8 +894,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyCommPresenterHrs_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyCommPresenterHrs_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -932,8 +916,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _DateTimeCreated_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _DateTimeCreated_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -958,8 +941,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyResidentLeadersHrs_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyResidentLeadersHrs_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -981,8 +963,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _QtyNonTenants_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _QtyNonTenants_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -1004,8 +985,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _Catagory_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _Catagory_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -1046,8 +1026,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _Dept_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _Dept_Validate(e As EventItem, r As EntityValidationResultsBuilder)
@@ -1077,8 +1056,7 @@ Public NotInheritable Class EventItem
             End Sub
 
             Private Shared Function _Site_ComputeIsReadOnly(e As EventItem) As Boolean
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Function
 
             Private Shared Sub _Site_Validate(e As EventItem, r As EntityValidationResultsBuilder)

@@ -112,26 +112,22 @@ Public NotInheritable Class EventsDataService
             ' Every permission check in this class returns True without reading d, so no caller is
             ' refused insert, update, delete or read at this level. Changing one check affects
             ' only its own set and operation.
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Catagories_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Catagories_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Catagories_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         ''' <summary>
@@ -183,8 +179,7 @@ Public NotInheritable Class EventsDataService
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of Catagory, Boolean))
             ' Nothing supplies no extra predicate, so reads return every row the query itself
             ' selects. A non-Nothing expression would apply to each query on this set.
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of Catagory, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -193,26 +188,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __Depts_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Depts_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Depts_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Depts_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __Depts_Inserting(
@@ -253,8 +244,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __Depts_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of Dept, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of Dept, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -263,26 +253,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __EventItems_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __EventItems_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __EventItems_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __EventItems_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __EventItems_Inserting(
@@ -323,8 +309,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __EventItems_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of EventItem, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of EventItem, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -333,26 +318,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __ScheduleEvents_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEvents_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEvents_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEvents_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __ScheduleEvents_Inserting(
@@ -393,8 +374,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __ScheduleEvents_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of ScheduleEvent, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of ScheduleEvent, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -403,26 +383,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __ScheduleEventTests_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEventTests_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEventTests_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __ScheduleEventTests_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __ScheduleEventTests_Inserting(
@@ -463,8 +439,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __ScheduleEventTests_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of ScheduleEventTest, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of ScheduleEventTest, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -472,26 +447,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __Sites_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Sites_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Sites_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Sites_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __Sites_Inserting(
@@ -532,8 +503,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __Sites_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of Site, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of Site, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         ''' <summary>
@@ -542,26 +512,22 @@ Public NotInheritable Class EventsDataService
         ''' </summary>
         Private Shared Function __Users_CanInsert(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Users_CanUpdate(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Users_CanDelete(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Function __Users_CanRead(
                     d As EventsDataService) As System.Boolean
-            Dim result As System.Boolean = True
-            Return result
+            Return True
         End Function
 
         Private Shared Sub __Users_Inserting(
@@ -602,8 +568,7 @@ Public NotInheritable Class EventsDataService
 
         Private Shared Function __Users_Filter(
                     d As EventsDataService) As System.Linq.Expressions.Expression(Of System.Func(Of User, Boolean))
-            Dim result As System.Linq.Expressions.Expression(Of System.Func(Of User, Boolean)) = Nothing
-            Return result
+            Return Nothing
         End Function
 
         Private Shared Function __SaveChanges_CanExecute(
